@@ -1,0 +1,20 @@
+-- The doctors, kept by the rest of the program, and the doctors saved under each speciality.
+CREATE TABLE IF NOT EXISTS DOCTORS (
+    DO_CODE    TEXT PRIMARY KEY,
+    DOC_NAME   TEXT NOT NULL,
+    DOC_QUAL   TEXT,
+    DOC_REGNO  TEXT,
+    DOC_MOBILE TEXT,
+    DOC_EMAIL  TEXT,
+    SP_CODE    TEXT NOT NULL
+);
+
+CREATE TABLE IF NOT EXISTS SPECIALITY_DOCTORS (
+    DEPT_CODE    TEXT,
+    SP_CODE      TEXT NOT NULL,
+    HEAD_DO_CODE TEXT NOT NULL,
+    DO_CODE      TEXT NOT NULL REFERENCES DOCTORS (DO_CODE),
+    DOC_QUAL     TEXT,
+    DOC_RANK     TEXT,
+    PRIMARY KEY (SP_CODE, DO_CODE)
+);
