@@ -6,6 +6,7 @@ PORT=${PORT:-8080}
 FASTCGI_PORT=${FASTCGI_PORT:-$((PORT + 1))}
 dotnet build src/App.vbproj
 run=$(mktemp -d)
+chmod 755 "$run" # nginx's workers write request bodies there
 sed -e "s|@PORT@|$PORT|; s|@FASTCGI_PORT@|$FASTCGI_PORT|; s|@SITE@|$PWD/site|; s|@RUN@|$run|g" nginx.conf > "$run/nginx.conf"
 fastcgi-mono-server4 /applications=/:"$PWD/site/" /socket=tcp:127.0.0.1:"$FASTCGI_PORT" &
 trap 'kill $!' EXIT

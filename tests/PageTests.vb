@@ -64,7 +64,8 @@ Public Class PageTests
 
     <Fact>
     Public Sub SaveIsShownAgainAndASecondSaveReplacesIt()
-        AddDoctors("SA1", "Anil Das", "SAVE", "SA2", "Bina Shah", "SAVE", "SA3", "Chand Bose", "SAVE")
+        ' Six doctors make a post larger than nginx keeps in memory.
+        AddDoctors("SA1", "Anil Das", "SAVE", "SA2", "Bina Shah", "SAVE", "SA3", "Chand Bose", "SAVE", "SA4", "Dev Rao", "SAVE", "SA5", "Ela Roy", "SAVE", "SA6", "Feroz Ali", "SAVE")
         Dim page As Page = Show("SAVE").Post("btSave", "hidDepartment", "MED", "txtheadofdepartment", "Anil Das", "hidheaddepartment", "SA1",
             "hidDocQual", "MBBS SA1", "txtregno", "555", "txtEmail", "anil@clinic.com", "txtMobile", "999",
             "rptDeptHeadDetails$ctl01$chkSelectDoc", "on", "rptDeptHeadDetails$ctl01$txtRank", "1",

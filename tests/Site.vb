@@ -11,7 +11,7 @@ Public Class Site
 
     Public Sub New()
         Dim repo As String = Path.GetFullPath(Path.Combine(AppContext.BaseDirectory, "../../../.."))
-        Dim run As String = Directory.CreateTempSubdirectory("site").FullName
+        Dim run As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
         Root = Path.Combine(run, "site")
         FileIO.FileSystem.CopyDirectory(Path.Combine(repo, "site"), Root)
         For Each dataFile As String In Directory.GetFiles(Path.Combine(Root, "App_Data"))
