@@ -12,9 +12,9 @@ Namespace Cylaza.Mediware.CAS.Core
             Return objConnection
         End Function
 
-        ''' <summary>Makes a command whose parameters are given as name, value pairs.</summary>
-        Private Function CreateCommand(ByVal objTransaction As Common.DbTransaction, ByVal sql As String, ByVal ParamArray nameValues() As Object) As Common.DbCommand
-            Dim objCommand As Common.DbCommand = objTransaction.Connection.CreateCommand()
+        ''' <summary>Makes a command, in the transaction when one is given, whose parameters are given as name, value pairs.</summary>
+        Private Function CreateCommand(ByVal objConnection As Common.DbConnection, ByVal objTransaction As Common.DbTransaction, ByVal sql As String, ByVal ParamArray nameValues() As Object) As Common.DbCommand
+            Dim objCommand As Common.DbCommand = objConnection.CreateCommand()
             objCommand.Transaction = objTransaction
             objCommand.CommandText = sql
             For i As Integer = 0 To nameValues.Length - 1 Step 2
@@ -34,17 +34,15 @@ Namespace Cylaza.Mediware.CAS.Core
         Public Function EMR_GetDepartmentHead(ByVal spCode As String, ByVal doCode As String) As DataTable
             Dim dtDoctors As New DataTable
             Using objConnection As Common.DbConnection = OpenConnection()
-                Using objTransaction As Common.DbTransaction = objConnection.BeginTransaction()
-                    Dim objAdapter As Common.DbDataAdapter = Common.DbProviderFactories.GetFactory(objConnection).CreateDataAdapter()
-                    objAdapter.SelectCommand = CreateCommand(objTransaction,
-                        "SELECT D.DO_CODE, D.DOC_NAME, D.DOC_QUAL, D.DOC_REGNO, D.DOC_MOBILE, D.DOC_EMAIL, " &
-                        "S.DOC_RANK AS DocRank, S.DO_CODE AS AsstDoCode, " &
-                        "CASE WHEN D.DO_CODE IN (SELECT HEAD_DO_CODE FROM SPECIALITY_DOCTORS WHERE SP_CODE = @SpCode) THEN D.DOC_NAME END AS MainDoCName " &
-                        "FROM DOCTORS D LEFT JOIN SPECIALITY_DOCTORS S ON S.SP_CODE = D.SP_CODE AND S.DO_CODE = D.DO_CODE " &
-                        "WHERE D.SP_CODE = @SpCode AND (@DoCode = '' OR D.DO_CODE = @DoCode) ORDER BY D.DOC_NAME",
-                        "@SpCode", spCode, "@DoCode", doCode)
-                    objAdapter.Fill(dtDoctors)
-                End Using
+                Dim objAdapter As Common.DbDataAdapter = Common.DbProviderFactories.GetFactory(objConnection).CreateDataAdapter()
+                objAdapter.SelectCommand = CreateCommand(objConnection, Nothing,
+                    "SELECT D.DO_CODE, D.DOC_NAME, D.DOC_QUAL, D.DOC_REGNO, D.DOC_MOBILE, D.DOC_EMAIL, " &
+                    "S.DOC_RANK AS DocRank, S.DO_CODE AS AsstDoCode, " &
+                    "CASE WHEN D.DO_CODE IN (SELECT HEAD_DO_CODE FROM SPECIALITY_DOCTORS WHERE SP_CODE = @SpCode) THEN D.DOC_NAME END AS MainDoCName " &
+                    "FROM DOCTORS D LEFT JOIN SPECIALITY_DOCTORS S ON S.SP_CODE = D.SP_CODE AND S.DO_CODE = D.DO_CODE " &
+                    "WHERE D.SP_CODE = @SpCode AND (@DoCode = '' OR D.DO_CODE = @DoCode) ORDER BY D.DOC_NAME",
+                    "@SpCode", spCode, "@DoCode", doCode)
+                objAdapter.Fill(dtDoctors)
             End Using
             Return dtDoctors
         End Function
@@ -52,10 +50,7 @@ Namespace Cylaza.Mediware.CAS.Core
         ''' <summary>Removes the doctors saved under the head's speciality.</summary>
         Public Sub DeleteDoctorUnderSpeciality(ByVal objHead As Domain.DoctorDto, ByVal lstDoctors As List(Of Domain.DoctorDto))
             Using objConnection As Common.DbConnection = OpenConnection()
-                Using objTransaction As Common.DbTransaction = objConnection.BeginTransaction()
-                    CreateCommand(objTransaction, "DELETE FROM SPECIALITY_DOCTORS WHERE SP_CODE = @SpCode", "@SpCode", objHead.SpCode).ExecuteNonQuery()
-                    objTransaction.Commit()
-                End Using
+                CreateCommand(objConnection, Nothing, "DELETE FROM SPECIALITY_DOCTORS WHERE SP_CODE = @SpCode", "@SpCode", objHead.SpCode).ExecuteNonQuery()
             End Using
         End Sub
 
@@ -68,12 +63,12 @@ Namespace Cylaza.Mediware.CAS.Core
             Try
                 Using objConnection As Common.DbConnection = OpenConnection()
                     Using objTransaction As Common.DbTransaction = objConnection.BeginTransaction()
-                        If CreateCommand(objTransaction, "UPDATE DOCTORS SET DOC_REGNO = @RegNo, DOC_EMAIL = @Email, DOC_MOBILE = @Mobile WHERE DO_CODE = @DoCode",
+                        If CreateCommand(objConnection, objTransaction, "UPDATE DOCTORS SET DOC_REGNO = @RegNo, DOC_EMAIL = @Email, DOC_MOBILE = @Mobile WHERE DO_CODE = @DoCode",
                             "@RegNo", objHead.DocRegNo, "@Email", objHead.DocEmail, "@Mobile", objHead.DocPhone, "@DoCode", objHead.DoCode).ExecuteNonQuery() = 0 Then
                             Throw New ApplicationException("No doctor with code '" + objHead.DoCode + "' to save as head of department")
                         End If
                         For Each objDoctor As Domain.DoctorDto In lstDoctors
-                            CreateCommand(objTransaction, "INSERT INTO SPECIALITY_DOCTORS (DEPT_CODE, SP_CODE, HEAD_DO_CODE, DO_CODE, DOC_QUAL, DOC_RANK) VALUES (@DeptCode, @SpCode, @HeadDoCode, @DoCode, @Qual, @Rank)",
+                            CreateCommand(objConnection, objTransaction, "INSERT INTO SPECIALITY_DOCTORS (DEPT_CODE, SP_CODE, HEAD_DO_CODE, DO_CODE, DOC_QUAL, DOC_RANK) VALUES (@DeptCode, @SpCode, @HeadDoCode, @DoCode, @Qual, @Rank)",
                                 "@DeptCode", objDoctor.DepartmentCode, "@SpCode", objDoctor.SpCode, "@HeadDoCode", objHead.DoCode,
                                 "@DoCode", objDoctor.DoCode, "@Qual", objDoctor.DocQualification, "@Rank", objDoctor.DocRank).ExecuteNonQuery()
                         Next
