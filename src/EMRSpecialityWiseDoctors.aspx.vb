@@ -201,8 +201,8 @@ Public Class EMR_EMRSpecialityWiseDoctors
     End Sub
 
     Public Function IsEmail(ByVal email As String) As Boolean
-        Static pattern As New Regex("^[_a-z0-9-]+(.[a-z0-9-]+)@[a-z0-9-]+(.[a-z0-9-]+)*(.[a-z]{2,4})$")
-        Return pattern.IsMatch(email)
+        Static pattern As New Regex("^[_a-z0-9-]+(.[a-z0-9-]+)?@[a-z0-9-]+(\.[a-z0-9-]+)*(\.[a-z]{2,4})$", RegexOptions.IgnoreCase)
+        Return pattern.IsMatch(email.Trim())
     End Function
 
     Protected Sub rptDeptHeadDetails_ItemDataBound(sender As Object, e As RepeaterItemEventArgs) Handles rptDeptHeadDetails.ItemDataBound

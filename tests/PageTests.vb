@@ -67,12 +67,12 @@ Public Class PageTests
         ' Six doctors make a post larger than nginx keeps in memory.
         AddDoctors("SA1", "Anil Das", "SAVE", "SA2", "Bina Shah", "SAVE", "SA3", "Chand Bose", "SAVE", "SA4", "Dev Rao", "SAVE", "SA5", "Ela Roy", "SAVE", "SA6", "Feroz Ali", "SAVE")
         Dim page As Page = Show("SAVE").Post("btSave", "hidDepartment", "MED", "txtheadofdepartment", "Anil Das", "hidheaddepartment", "SA1",
-            "hidDocQual", "MBBS SA1", "txtregno", "555", "txtEmail", "anil@clinic.com", "txtMobile", "999",
+            "hidDocQual", "MBBS SA1", "txtregno", "555", "txtEmail", "A@Clinic.com", "txtMobile", "999",
             "rptDeptHeadDetails$ctl01$chkSelectDoc", "on", "rptDeptHeadDetails$ctl01$txtRank", "1",
             "rptDeptHeadDetails$ctl02$chkSelectDoc", "on", "rptDeptHeadDetails$ctl02$txtRank", "2")
         Assert.Contains(Ran("ShowSuccess();"), page.Html)
         Assert.Contains(Ran("$('#btnCancel').click();"), page.Html)
-        Assert.Equal("555|anil@clinic.com|999", Site.Sql("SELECT DOC_REGNO, DOC_EMAIL, DOC_MOBILE FROM DOCTORS WHERE DO_CODE = 'SA1';"))
+        Assert.Equal("555|A@Clinic.com|999", Site.Sql("SELECT DOC_REGNO, DOC_EMAIL, DOC_MOBILE FROM DOCTORS WHERE DO_CODE = 'SA1';"))
         Assert.Equal("MED|SA1|SA1|MBBS SA1|1" & vbLf & "MED|SA1|SA2|MBBS SA2|2",
                      Site.Sql("SELECT DEPT_CODE, HEAD_DO_CODE, DO_CODE, DOC_QUAL, DOC_RANK FROM SPECIALITY_DOCTORS WHERE SP_CODE = 'SAVE' ORDER BY DO_CODE;"))
 
@@ -81,7 +81,7 @@ Public Class PageTests
                                               page.Fields("rptDeptHeadDetails$ctl02$chkSelectDoc"), page.Fields("rptDeptHeadDetails$ctl02$txtRank")})
         Assert.Equal({"Anil Das", "SA1", "555"}, {page.Fields("txtheadofdepartment"), page.Fields("hidheaddepartment"), page.Fields("txtregno")})
 
-        page = page.Post("btSave", "hidDepartment", "MED", "hidDocQual", "MBBS SA1", "rptDeptHeadDetails$ctl01$chkSelectDoc", Nothing,
+        page = page.Post("btSave", "hidDepartment", "MED", "hidDocQual", "MBBS SA1", "txtEmail", " anil@clinic.com ", "rptDeptHeadDetails$ctl01$chkSelectDoc", Nothing,
             "rptDeptHeadDetails$ctl02$chkSelectDoc", Nothing, "rptDeptHeadDetails$ctl03$chkSelectDoc", "on", "rptDeptHeadDetails$ctl03$txtRank", "5")
         Assert.Contains(Ran("ShowSuccess();"), page.Html)
         Assert.Equal("SA3|5", Site.Sql("SELECT DO_CODE, DOC_RANK FROM SPECIALITY_DOCTORS WHERE SP_CODE = 'SAVE';"))
@@ -108,8 +108,10 @@ Public Class PageTests
         Assert.Contains(Ran("ShowError('Warning','Please Select Head of Department');"), page.Html)
         Assert.Equal({"", "", ""}, {page.Fields("txtregno"), page.Fields("txtEmail"), page.Fields("txtMobile")})
 
-        page = shown.Post("btSave", ticked.Concat({"txtheadofdepartment", "Esha Jain", "txtEmail", "esha.clinic.com"}).ToArray())
+        Dim started As DateTime = DateTime.Now
+        page = shown.Post("btSave", ticked.Concat({"txtheadofdepartment", "Esha Jain", "txtEmail", "esha@governmentmedicalcollegehospitalchennai.com."}).ToArray())
         Assert.Contains(Ran("ShowError('Warning','Not a Valid Email ID');"), page.Html)
+        Assert.True(DateTime.Now - started < TimeSpan.FromSeconds(5))
 
         page = shown.Post("btSave", "hidDepartment", "MED", "hidheaddepartment", "RU1", "txtheadofdepartment", "Esha Jain", "txtregno", "42")
         Assert.Contains(Ran("ShowError('Warning','Please Select Doctors Under The Selected Speciality');"), page.Html)
