@@ -52,6 +52,12 @@ Public Class EMR_EMRSpecialityWiseDoctors
             Dim objDoctorBLL As New DoctorBLL
             Dim dtSpecialityDeptDoc As New DataTable
             Dim objgen As New GenFunction
+            ' The previous speciality's head is cleared, so it cannot be saved against this one.
+            txtheadofdepartment.Value = ""
+            hidheaddepartment.Value = ""
+            txtregno.Value = ""
+            txtEmail.Value = ""
+            txtMobile.Value = ""
             dtSpecialityDeptDoc = objDoctorBLL.EMR_GetDepartmentHead(hidspeciality.Value, "")
             If (dtSpecialityDeptDoc.Rows.Count > 0) Then
 
@@ -72,7 +78,7 @@ Public Class EMR_EMRSpecialityWiseDoctors
                     txtheadofdepartment.Value = CType(dtSpecialityDeptDoc.Rows(0)("MainDoCName"), String)
                     hidheaddepartment.Value = CType(dtSpecialityDeptDoc.Rows(0)("DO_CODE"), String)
                     ' These checks are needed because CType on DBNull throws. A null value leaves
-                    ' the box's current text in place rather than clearing it.
+                    ' the box empty.
                     If (Not IsDBNull(dtSpecialityDeptDoc.Rows(0)("DOC_REGNO"))) Then
                         txtregno.Value = CType(dtSpecialityDeptDoc.Rows(0)("DOC_REGNO"), String)
                     End If

@@ -57,9 +57,16 @@ Public Class PageTests
         Assert.False(page.Fields.ContainsKey("rptDeptHeadDetails$ctl01$chkSelectDoc"))
         Assert.Equal("on", page.Fields("rptDeptHeadDetails$ctl02$chkSelectDoc"))
         Assert.Equal("3", page.Fields("rptDeptHeadDetails$ctl02$txtRank"))
-        Assert.Equal({"Asha Rao", "SH1", "RSH1", "SH1@clinic.com", "MSH1"},
-                     {page.Fields("txtheadofdepartment"), page.Fields("hidheaddepartment"), page.Fields("txtregno"), page.Fields("txtEmail"), page.Fields("txtMobile")})
+        Dim head = Function(shown As Page) {shown.Fields("txtheadofdepartment"), shown.Fields("hidheaddepartment"), shown.Fields("txtregno"), shown.Fields("txtEmail"), shown.Fields("txtMobile")}
+        Assert.Equal({"Asha Rao", "SH1", "RSH1", "SH1@clinic.com", "MSH1"}, head(page))
         Assert.Contains(Ran("scrolltbl();"), page.Html)
+
+        ' The next speciality shown keeps nothing of this head: its head has no details, then there is no head.
+        Site.Sql("INSERT INTO DOCTORS VALUES ('SH4', 'Dina Paul', 'MD', NULL, NULL, NULL, 'SHOW2'), ('SH5', 'Ezra Lal', 'MD', 'R5', 'M5', 'e@clinic.com', 'SHOW3');" &
+                 "INSERT INTO SPECIALITY_DOCTORS VALUES ('MED', 'SHOW2', 'SH4', 'SH4', 'MD', '1');")
+        page = page.Post("btShow", "txtspeciality", "SHOW2", "hidspeciality", "SHOW2")
+        Assert.Equal({"Dina Paul", "SH4", "", "", ""}, head(page))
+        Assert.Equal({"", "", "", "", ""}, head(page.Post("btShow", "txtspeciality", "SHOW3", "hidspeciality", "SHOW3")))
     End Sub
 
     <Fact>
