@@ -131,10 +131,11 @@ Public Class PageTests
     Public Sub FailuresAreWrittenToTheLogFile()
         Dim log As String = Path.Combine(Site.Root, "App_Data", "ErrorLog.txt")
         AddDoctors("LO1", "Gita Pai", "LOG")
-        ' A head that is not a doctor can't be written: Save fails and nothing is written.
+        Site.Sql("INSERT INTO SPECIALITY_DOCTORS VALUES ('MED', 'LOG', 'LO1', 'LO1', 'MBBS LO1', '1');")
+        ' A head that is not a doctor can't be written: Save fails, and the doctors saved before stay.
         Dim page As Page = Show("LOG").Post("btSave", "txtheadofdepartment", "Nobody", "hidheaddepartment", "NONE", "rptDeptHeadDetails$ctl01$chkSelectDoc", "on")
         Assert.DoesNotContain(Ran("ShowSuccess();"), page.Html)
-        Assert.Equal("", Site.Sql("SELECT * FROM SPECIALITY_DOCTORS WHERE SP_CODE = 'LOG';"))
+        Assert.Equal("MED|LOG|LO1|LO1|MBBS LO1|1", Site.Sql("SELECT * FROM SPECIALITY_DOCTORS WHERE SP_CODE = 'LOG';"))
         Assert.Contains("SaveDoctorUnderSpeciality", File.ReadAllText(log))
 
         File.Move(Site.Database, Site.Database + ".away")

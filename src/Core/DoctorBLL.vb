@@ -47,22 +47,28 @@ Namespace Cylaza.Mediware.CAS.Core
             Return dtDoctors
         End Function
 
-        ''' <summary>Removes the doctors saved under the head's speciality.</summary>
+        ''' <summary>The transaction of DeleteDoctorUnderSpeciality, until SaveDoctorUnderSpeciality ends it.</summary>
+        Private objDeleteTransaction As Common.DbTransaction
+
+        ''' <summary>
+        ''' Removes the doctors saved under the head's speciality, in a transaction that
+        ''' SaveDoctorUnderSpeciality commits with the new rows, or rolls back when it fails.
+        ''' </summary>
         Public Sub DeleteDoctorUnderSpeciality(ByVal objHead As Domain.DoctorDto, ByVal lstDoctors As List(Of Domain.DoctorDto))
-            Using objConnection As Common.DbConnection = OpenConnection()
-                CreateCommand(objConnection, Nothing, "DELETE FROM SPECIALITY_DOCTORS WHERE SP_CODE = @SpCode", "@SpCode", objHead.SpCode).ExecuteNonQuery()
-            End Using
+            objDeleteTransaction = OpenConnection().BeginTransaction()
+            CreateCommand(objDeleteTransaction.Connection, objDeleteTransaction, "DELETE FROM SPECIALITY_DOCTORS WHERE SP_CODE = @SpCode", "@SpCode", objHead.SpCode).ExecuteNonQuery()
         End Sub
 
         ''' <summary>
         ''' Writes the head's registration number, email and mobile to the head's doctor record and
         ''' one row for each doctor under the speciality. Returns False, with the failure logged and
-        ''' nothing written, when any of it can't be written.
+        ''' nothing written or deleted, when any of it can't be written.
         ''' </summary>
         Public Function SaveDoctorUnderSpeciality(ByVal objHead As Domain.DoctorDto, ByVal lstDoctors As List(Of Domain.DoctorDto)) As Boolean
             Try
-                Using objConnection As Common.DbConnection = OpenConnection()
-                    Using objTransaction As Common.DbTransaction = objConnection.BeginTransaction()
+                Using objConnection As Common.DbConnection = If(objDeleteTransaction Is Nothing, OpenConnection(), objDeleteTransaction.Connection)
+                    Using objTransaction As Common.DbTransaction = If(objDeleteTransaction, objConnection.BeginTransaction())
+                        objDeleteTransaction = Nothing
                         If CreateCommand(objConnection, objTransaction, "UPDATE DOCTORS SET DOC_REGNO = @RegNo, DOC_EMAIL = @Email, DOC_MOBILE = @Mobile WHERE DO_CODE = @DoCode",
                             "@RegNo", objHead.DocRegNo, "@Email", objHead.DocEmail, "@Mobile", objHead.DocPhone, "@DoCode", objHead.DoCode).ExecuteNonQuery() = 0 Then
                             Throw New ApplicationException("No doctor with code '" + objHead.DoCode + "' to save as head of department")
