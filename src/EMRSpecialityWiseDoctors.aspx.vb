@@ -51,7 +51,6 @@ Public Class EMR_EMRSpecialityWiseDoctors
         Try
             Dim objDoctorBLL As New DoctorBLL
             Dim dtSpecialityDeptDoc As New DataTable
-            Dim objgen As New GenFunction
             ' The previous speciality's head is cleared, so it cannot be saved against this one.
             txtheadofdepartment.Value = ""
             hidheaddepartment.Value = ""
@@ -106,7 +105,6 @@ Public Class EMR_EMRSpecialityWiseDoctors
         Dim objDto As New DoctorDto
         Dim objDoctorBllSpeciality As New DoctorBLL
         Dim Flag As Integer = 0
-        Dim rtpInvestigation As Repeater
 
         ' The registration number, email and mobile are cleared so they cannot be saved later
         ' against a different head.
@@ -133,7 +131,6 @@ Public Class EMR_EMRSpecialityWiseDoctors
             objDto.DocEmail = CType(Me.FindControl("txtEmail"), HtmlInputText).Value
             objDto.DocRegNo = CType(Me.FindControl("txtregno"), HtmlInputText).Value
 
-            rtpInvestigation = rptDeptHeadDetails
             For Each Item In rptDeptHeadDetails.Items
                 Dim chkitem As HtmlInputCheckBox = Item.FindControl("chkSelectDoc")
                 ' Only data rows are read, so header, footer and separator templates are skipped.
@@ -154,7 +151,6 @@ Public Class EMR_EMRSpecialityWiseDoctors
                     End If
                 End If
             Next
-            rtpInvestigation = Nothing
             ' Flag is set only by a ticked data row, so saving with no doctor ticked is refused.
             If Flag = 0 Then
                 RunScript("ShowError('Warning','Please Select Doctors Under The Selected Speciality');", True)
@@ -194,7 +190,6 @@ Public Class EMR_EMRSpecialityWiseDoctors
     ''' cleared by this handler.
     ''' </summary>
     Protected Sub btnCancel_ServerClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.ServerClick
-        Dim dtSpecialityDeptDoc As New DataTable
         hidDepartment.Value = ""
         hidheaddepartment.Value = ""
         hidregno.Value = ""
