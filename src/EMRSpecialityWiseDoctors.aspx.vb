@@ -123,13 +123,13 @@ Public Class EMR_EMRSpecialityWiseDoctors
             Exit Sub
         Else
 
-            objDto.DoCode = CType(Me.FindControl("hidheaddepartment"), HtmlInputHidden).Value
-            objDto.DepartmentCode = CType(Me.FindControl("hidDepartment"), HtmlInputHidden).Value
-            objDto.DocQualification = CType(Me.FindControl("hidDocQual"), HtmlInputHidden).Value
-            objDto.SpCode = CType(Me.FindControl("hidspeciality"), HtmlInputHidden).Value
-            objDto.DocPhone = CType(Me.FindControl("txtMobile"), HtmlInputText).Value
-            objDto.DocEmail = CType(Me.FindControl("txtEmail"), HtmlInputText).Value
-            objDto.DocRegNo = CType(Me.FindControl("txtregno"), HtmlInputText).Value
+            objDto.DoCode = hidheaddepartment.Value
+            objDto.DepartmentCode = hidDepartment.Value
+            objDto.DocQualification = hidDocQual.Value
+            objDto.SpCode = hidspeciality.Value
+            objDto.DocPhone = txtMobile.Value
+            objDto.DocEmail = txtEmail.Value
+            objDto.DocRegNo = txtregno.Value
 
             For Each Item In rptDeptHeadDetails.Items
                 Dim chkitem As HtmlInputCheckBox = Item.FindControl("chkSelectDoc")
@@ -143,9 +143,9 @@ Public Class EMR_EMRSpecialityWiseDoctors
                         objdoctordto.DoCode = CType(Item.FindControl("hidDoCode"), HtmlInputHidden).Value
                         ' Department and speciality come from the page-level fields, so every
                         ' ticked doctor is saved under the same pair as the head.
-                        objdoctordto.DepartmentCode = CType(Me.FindControl("hidDepartment"), HtmlInputHidden).Value
+                        objdoctordto.DepartmentCode = hidDepartment.Value
                         objdoctordto.DocQualification = CType(Item.FindControl("hidDoctorQual"), HtmlInputHidden).Value
-                        objdoctordto.SpCode = CType(Me.FindControl("hidspeciality"), HtmlInputHidden).Value
+                        objdoctordto.SpCode = hidspeciality.Value
                         objdoctordto.DocRank = CType(Item.FindControl("txtRank"), HtmlInputText).Value
                         lstDoctorDetails.Add(objdoctordto)
                     End If
